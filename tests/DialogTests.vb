@@ -98,7 +98,12 @@ Public Class DialogTests
         Dim f As LnResize.Main = StartMain()
         f.MenuItem4.PerformClick()
         f.Close()
-        Dim viewer As Process = Process.GetProcessesByName("xchm").Single()
+        Dim viewer As Process = Nothing
+        For i As Integer = 1 To 50
+            viewer = Process.GetProcessesByName("xchm").SingleOrDefault()
+            If viewer IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
         Dim args() As String = IO.File.ReadAllText("/proc/" + viewer.Id.ToString() + "/cmdline").TrimEnd(ChrW(0)).Split(ChrW(0))
         viewer.Kill()
         Dim bytes() As Byte = IO.File.ReadAllBytes(args(1))
