@@ -1,5 +1,3 @@
-Imports System.Drawing.Imaging
-
 ''' <summary>
 ''' 仕事4 (プレビューと保存ダイアログ)、仕事6 (設定)、仕事7 (ヘルプ)、仕事8 (バージョン情報)。
 ''' </summary>
@@ -18,24 +16,25 @@ Public Class DialogTests
     <Fact>
     Public Sub PreviewShowsEachResultAndSaveDialogSavesUnderChosenNameOrNothing()
         Dim dir As String = NewFolder()
-        Dim f As LnResize.Main = StartMain("RefineFlag", 0)
+        Dim f As LnResize.Main = StartMain("RefineFlag", 0, "SizePosition", 0)
         Dim view As LnResize.View1 = CType(PrivateField(f, "m_View1"), LnResize.View1)
         Dim shown As New List(Of String)
         OnModal(Sub(dlg)
-                    shown.Add(view.Visible.ToString() + " " + view.PictureBox1.Image.Size.ToString())
+                    shown.Add(String.Join(" ", view.Visible, view.PictureBox1.Image.Size, view.ClientSize))
                     Find(Of ComboBox)(dlg).First(Function(c) c.GetType() Is GetType(ComboBox) And c.DropDownStyle = ComboBoxStyle.DropDown).Text = dir + "/chosen.jpg"
                     CType(dlg.AcceptButton, Button).PerformClick()
                 End Sub,
                 Sub(dlg)
-                    shown.Add(view.Visible.ToString() + " " + view.PictureBox1.Image.Size.ToString())
+                    shown.Add(String.Join(" ", view.Visible, view.PictureBox1.Image.Size, view.ClientSize))
                     CType(dlg.CancelButton, Button).PerformClick()
                 End Sub)
-        Drop(f, MakeImage(dir + "/first.png", 1600, 1200, ImageFormat.Png), MakeImage(dir + "/second.png", 600, 900, ImageFormat.Png))
+        Drop(f, MakeImage(dir + "/first.png", 1600, 1200, ImageFormat.Png), MakeImage(dir + "/second.png", 1200, 1800, ImageFormat.Png))
         Assert.False(view.Visible)
         Assert.False(view.IsDisposed)
         f.Close()
-        Assert.Equal({"True {Width=800, Height=600}", "True {Width=533, Height=800}"}, shown)
-        Assert.Equal("800x600 Format24bppRgb", ImageInfo(dir + "/chosen.jpg"))
+        ' README のテストコマンドの画面 1280x1024 に収まるよう、プレビューは 1/2 で表示される
+        Assert.Equal({"True {Width=1280, Height=960} {Width=640, Height=480}", "True {Width=853, Height=1280} {Width=426, Height=640}"}, shown)
+        Assert.Equal("1280x960 Format24bppRgb", ImageInfo(dir + "/chosen.jpg"))
         Assert.Equal(3, IO.Directory.GetFiles(dir).Length)
     End Sub
 

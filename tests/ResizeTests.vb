@@ -1,5 +1,3 @@
-Imports System.Drawing.Imaging
-
 ''' <summary>
 ''' 仕事2 (ドロップした画像の縮小と保存)、仕事3 (画質の補正)、仕事5 (画像でないファイル)。
 ''' </summary>

@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports Microsoft.Win32
-
 ''' <summary>
 ''' テスト用の共通処理: レジストリの設定から Main を起動し、ファイルのドロップやモーダルウィンドウの操作を行う。
 ''' </summary>
