@@ -62,13 +62,15 @@ Public Class DialogTests
                     dlg.Button1.PerformClick()
                 End Sub,
                 Sub(frm)
-                    CType(frm, LnResize.Setting).rdoBMP24.Checked = True
-                    CType(frm, LnResize.Setting).Button1.PerformClick()
+                    Dim dlg As LnResize.Setting = CType(frm, LnResize.Setting)
+                    dlg.rdoBMP24.Checked = True
+                    dlg.Button1.PerformClick()
                 End Sub,
                 Sub(frm)
-                    CType(frm, LnResize.Setting).nudPixels1.Value = 200
-                    CType(frm, LnResize.Setting).rdoJPEG.Checked = True
-                    CType(frm, LnResize.Setting).Button2.PerformClick()
+                    Dim dlg As LnResize.Setting = CType(frm, LnResize.Setting)
+                    dlg.nudPixels1.Value = 200
+                    dlg.rdoJPEG.Checked = True
+                    dlg.Button2.PerformClick()
                 End Sub)
         f.MenuItem1.PerformClick()
         Assert.Equal("1280 320 80 50 True False True", seen)

@@ -60,7 +60,7 @@ Public Class ResizeTests
         Dim message As String = Nothing
         Dim f As LnResize.Main = StartMain()
         OnModal(Sub(box)
-                    message = CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+                    message = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
                     box.Close()
                 End Sub)
         Drop(f, dir + "/memo.txt")
