@@ -135,6 +135,7 @@ Public Class Main
             Case Else
                 rdo05.Checked = True
         End Select
+        regkey.Close()
 
         'スクリーンの解像度を求める
         m_MonDotX = GetSystemMetrics(0)
@@ -289,7 +290,13 @@ Public Class Main
 
         ' Image.FromFile keeps the source file open until it is disposed. It must be released
         ' before saving, because the save path can be the same file.
-        m_OrgImg = Image.FromFile(strPath)                      'オリジナル画像の生成
+        Try
+            m_OrgImg = Image.FromFile(strPath)                  'オリジナル画像の生成
+        Catch ex As OutOfMemoryException                        '画像として読めないファイル
+            MsgBox(stFile + " は対象となる画像ファイルではありません。" + vbCr + "処理をスキップします。")
+            StatusBarPanel2.Text = stPreStBarMessage
+            Exit Sub
+        End Try
         sub_ResizeImage()                                       '2段階リサイズ
         m_OrgImg.Dispose()
 
@@ -404,6 +411,7 @@ Public Class Main
         grap = Graphics.FromImage(newImg)       '処理用オブジェクト
         pointRectan = New Rectangle(0, 0, holdWidth, holdHeight)
         grap.DrawImage(m_OrgImg, pointRectan)       'リサイズ
+        grap.Dispose()
         m_Bitmap = newImg                           'リサイズ終了
     End Sub
 
@@ -615,6 +623,7 @@ Public Class Main
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
         Dim dlgAbout As New about
         dlgAbout.ShowDialog()
+        dlgAbout.Dispose()
     End Sub
 
     Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
