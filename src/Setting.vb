@@ -50,7 +50,7 @@ Public Class Setting
 
     End Sub
 
-    Private Sub lblPixels5_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles nudPixels5.Validating
+    Private Sub nudPixels5_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles nudPixels5.Validating
 
         If nudPixels5.Value < 1 Then
             nudPixels5.Value = 1
