@@ -266,7 +266,6 @@ Public Class Main
         Dim bolFlag As Boolean
         Dim stPreStBarMessage As String     'StatusBarPanel2のテキストを保存
 
-        Dim intCount As Integer
         Dim lngSize As Integer
         Dim Rect As Rectangle
         Dim bmpData As BitmapData
@@ -303,7 +302,6 @@ Public Class Main
         If CheckBox1.Checked Then
             Rect = New Rectangle(0, 0, m_Bitmap.Width, m_Bitmap.Height)
             bmpData = m_Bitmap.LockBits(Rect, ImageLockMode.ReadWrite, PixelFormat.Format24bppRgb)
-            intCount = bmpData.Stride
             ' Rounds the row length up to an even byte count, e.g. stride 3072 stays 3072 and 3073
             ' becomes 3074. Every row offset in sub_DotOperate steps by this value, so it has to
             ' equal the real row step of the locked data.
