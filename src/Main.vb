@@ -516,7 +516,7 @@ Public Class Main
             ' only while m_Infl is between 0 and 1.
             dblHensatu = (lngHist(intN) * 255 / lngRuiseki)     '偏差値（倍）
             '偏差値 - 均等化された輝度で差分を求める(度合いをm_Inflの割合にする)
-            m_aCTbl(intN) = CByte((((dblHensatu - intN)) * m_Infl) + intN)
+            m_aCTbl(intN) = CByte(((dblHensatu - intN) * m_Infl) + intN)
         Next
         For intYR = 0 To m_Bitmap.Height - 1
             For intXB = 0 To m_Bitmap.Width - 1
